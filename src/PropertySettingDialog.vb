@@ -1,0 +1,3 @@
+Public Class PropertySettingDialog
+
+End Class
