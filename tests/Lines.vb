@@ -1,0 +1,103 @@
+' Drives formMain as the program makes it, and plays the rig and the PC at the far ends of
+' stubs/serial-lines.
+Imports System.Reflection
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+Public MustInherit Class Lines
+    Implements IDisposable
+
+    Protected ReadOnly Rig As New SerialPort("/tmp/zrig-rig")
+    Protected ReadOnly PC As New SerialPort("/tmp/zrig-pc")
+    Protected ReadOnly f As formMain
+    Private ReadOnly ui As Threading.SynchronizationContext
+
+    Protected Sub New()
+        Rig.Open()
+        PC.Open()
+        f = WindowsApplication1.My.MyProject.Forms.formMain
+        f.Show()
+        Application.DoEvents()
+        ui = Threading.SynchronizationContext.Current
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        f.Close()
+        ' Lets the rig reader end before the next test opens the port again.
+        Pump(300)
+        Rig.Close()
+        PC.Close()
+    End Sub
+
+    Protected Shared Sub Pump(ms As Integer)
+        Dim until As Date = Now.AddMilliseconds(ms)
+        While Now < until
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        End While
+    End Sub
+
+    Protected Sub Connect()
+        Pick(f.RigComList, "/dev/ttyUSB0")
+        Pick(f.PCComList, "/dev/ttyUSB1")
+    End Sub
+
+    ''' <summary>
+    ''' Selects a port as a user would. The rig reader then reports to the form's context, as in the
+    ''' program, and not to the one that xunit puts around a test.
+    ''' </summary>
+    Protected Sub Pick(list As ListBox, port As String)
+        Threading.SynchronizationContext.SetSynchronizationContext(ui)
+        list.SelectedItem = port
+    End Sub
+
+    ''' <summary>
+    ''' Reads from a far end until it holds as many characters as expected, or two seconds pass.
+    ''' </summary>
+    Protected Shared Function Heard(port As SerialPort, expected As String) As String
+        Dim got As String = ""
+        Dim until As Date = Now.AddSeconds(2)
+        While got.Length < expected.Length AndAlso Now < until
+            Application.DoEvents()
+            If port.BytesToRead > 0 Then got += port.ReadExisting()
+            Threading.Thread.Sleep(10)
+        End While
+        Return got
+    End Function
+
+    ''' <summary>
+    ''' Sends to COMPC from the PC's end and raises DataReceived as .NET would; Mono never does.
+    ''' </summary>
+    Protected Sub PCSays(s As String)
+        PC.Write(s)
+        While f.COMPC.BytesToRead < s.Length
+            Threading.Thread.Sleep(10)
+        End While
+        Dim args = GetType(SerialDataReceivedEventArgs).GetConstructor(BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {GetType(SerialData)}, Nothing).Invoke({SerialData.Chars})
+        GetType(SerialPort).GetMethod("OnDataReceived", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.COMPC, {args})
+    End Sub
+
+    Protected Shared Sub DoubleClick(c As Control)
+        Dim m As New MouseEventArgs(MouseButtons.Left, 2, 1, 1, 0)
+        c.GetType().GetMethod("OnMouseDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {m})
+        c.GetType().GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {m})
+    End Sub
+
+    ''' <summary>
+    ''' Runs act on the UI thread once a modal dialog other than formMain is open.
+    ''' </summary>
+    Protected Sub OnDialog(act As Action(Of Form))
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               For Each d As Form In Application.OpenForms
+                                   If d IsNot f Then
+                                       t.Stop()
+                                       act(d)
+                                       Exit For
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+    End Sub
+
+End Class
