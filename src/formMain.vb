@@ -318,6 +318,7 @@ Public Class formMain
     End Sub
 
     Private Sub TweetPC(p1 As String)
+        Call PrintERR("[PC] " & p1)
     End Sub
 
     Private Sub SendRig(p1 As String)
@@ -327,6 +328,7 @@ Public Class formMain
     End Sub
 
     Private Sub TweetRig(p1 As String)
+        Call PrintERR("[Rig] " & p1)
     End Sub
 
     Private Sub TweetNewCmd(p1 As String)
@@ -432,7 +434,7 @@ Public Class formMain
             Case "PKT-U"
                 Call SendRig("MD0C;")
             Case Else
-                Call PrintERR("unknown Mode : " & ListBox1.SelectedItem.ToString.Substring(9))
+                Call PrintERR("unknown Mode : " & ListBox1.SelectedItem.ToString.Substring(11))
         End Select
 
         ListBox1.SelectedItems.Clear()
