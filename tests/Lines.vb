@@ -12,9 +12,16 @@ Public MustInherit Class Lines
     Protected ReadOnly f As formMain
     Private ReadOnly ui As Threading.SynchronizationContext
 
+    ' A listed port that cannot be opened: a plain file where Mono looks for serial devices.
+    Protected Const DeadPort As String = "/dev/ttyUSB9"
+
     Protected Sub New()
+        IO.File.WriteAllText(DeadPort, "")
         Rig.Open()
         PC.Open()
+        ' Drops what an earlier test left unread.
+        Rig.DiscardInBuffer()
+        PC.DiscardInBuffer()
         f = WindowsApplication1.My.MyProject.Forms.formMain
         f.Show()
         Application.DoEvents()
@@ -22,16 +29,20 @@ Public MustInherit Class Lines
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        f.Close()
+        If Not f.IsDisposed Then f.Close()
+        IO.File.Delete(DeadPort)
         ' Lets the rig reader end before the next test opens the port again.
-        Pump(300)
+        WaitForReaderEnd()
         Rig.Close()
         PC.Close()
     End Sub
 
-    Protected Shared Sub Pump(ms As Integer)
-        Dim until As Date = Now.AddMilliseconds(ms)
-        While Now < until
+    ''' <summary>
+    ''' Pumps the form's messages until the rig reader has ended, as it does once COMRig closes.
+    ''' </summary>
+    Protected Sub WaitForReaderEnd()
+        Dim until As Date = Now.AddSeconds(2)
+        While f.BackgroundWorker1.IsBusy AndAlso Now < until
             Application.DoEvents()
             Threading.Thread.Sleep(10)
         End While
@@ -70,11 +81,12 @@ Public MustInherit Class Lines
     ''' </summary>
     Protected Sub PCSays(s As String)
         PC.Write(s)
-        While f.COMPC.BytesToRead < s.Length
+        Dim until As Date = Now.AddSeconds(2)
+        While f.COMPC.BytesToRead < s.Length AndAlso Now < until
             Threading.Thread.Sleep(10)
         End While
         Dim args = GetType(SerialDataReceivedEventArgs).GetConstructor(BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {GetType(SerialData)}, Nothing).Invoke({SerialData.Chars})
-        GetType(SerialPort).GetMethod("OnDataReceived", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.COMPC, {args})
+        GetType(SerialPort).GetMethod("OnDataReceived", BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {GetType(SerialDataReceivedEventArgs)}, Nothing).Invoke(f.COMPC, {args})
     End Sub
 
     Protected Shared Sub DoubleClick(c As Control)
@@ -98,6 +110,16 @@ Public MustInherit Class Lines
                                Next
                            End Sub
         t.Start()
+    End Sub
+
+    ''' <summary>
+    ''' Answers the next InputBox with text, as a user would.
+    ''' </summary>
+    Protected Sub Answer(text As String)
+        OnDialog(Sub(d)
+                     d.Controls.OfType(Of TextBox)().First().Text = text
+                     d.AcceptButton.PerformClick()
+                 End Sub)
     End Sub
 
 End Class
