@@ -3,20 +3,40 @@ Imports System.IO
 Public Class LogTest
     Inherits Lines
 
+    ''' <summary>
+    ''' Pumps until the log holds text, or two seconds pass, and returns the log. Each reply is sent
+    ''' once the last is handled, so that the rig reader and the form never append at once.
+    ''' </summary>
+    Private Shared Function LogWith(text As String) As String
+        Dim log As String = ""
+        Dim until As Date = Now.AddSeconds(2)
+        While Not log.Contains(text) AndAlso Now < until
+            Application.DoEvents()
+            Using r As New StreamReader(New FileStream("zRig.err", FileMode.Open, FileAccess.Read, FileShare.ReadWrite))
+                log = r.ReadToEnd()
+            End Using
+        End While
+        Return log
+    End Function
+
     <Fact>
     Public Sub LogsTrafficOnlyWhenTheFileExists()
         File.WriteAllText("zRig.err", "")
         Try
             Connect()
-            Rig.Write("FA07074000;ZZ1;MD00;")
-            Assert.Equal("FA00007074000;MD0;", Heard(PC, "FA00007074000;MD0;"))
+            Rig.Write("FA07074000;")
+            Heard(PC, "FA00007074000;")
+            Rig.Write("MD00;")
+            Heard(PC, "MD0;")
+            Rig.Write("ZZ1;")
+            LogWith("[New]")
 
             ' A memo whose mode is not known logs that mode.
             f.MEMOToolStripMenuItem.PerformClick()
             f.ListBox1.SelectedIndex = 0
             DoubleClick(f.ListBox1)
 
-            Dim log As String = File.ReadAllText("zRig.err")
+            Dim log As String = LogWith("unknown Mode")
             Assert.Contains(" [Rig] R FA07074000;" & vbCrLf, log)
             Assert.Contains(" [PC] S FA00007074000;" & vbCrLf, log)
             Assert.Contains(" [New] Rig ZZ1 ", log)
