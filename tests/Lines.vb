@@ -38,14 +38,21 @@ Public MustInherit Class Lines
     End Sub
 
     ''' <summary>
-    ''' Pumps the form's messages until the rig reader has ended, as it does once COMRig closes.
+    ''' Pumps the form's messages until done returns True, or two seconds pass.
     ''' </summary>
-    Protected Sub WaitForReaderEnd()
+    Protected Shared Sub PumpUntil(done As Func(Of Boolean))
         Dim until As Date = Now.AddSeconds(2)
-        While f.BackgroundWorker1.IsBusy AndAlso Now < until
+        While Not done() AndAlso Now < until
             Application.DoEvents()
             Threading.Thread.Sleep(10)
         End While
+    End Sub
+
+    ''' <summary>
+    ''' Waits for the rig reader to end, as it does once COMRig closes.
+    ''' </summary>
+    Protected Sub WaitForReaderEnd()
+        PumpUntil(Function() Not f.BackgroundWorker1.IsBusy)
     End Sub
 
     Protected Sub Connect()
@@ -67,12 +74,10 @@ Public MustInherit Class Lines
     ''' </summary>
     Protected Shared Function Heard(port As SerialPort, expected As String) As String
         Dim got As String = ""
-        Dim until As Date = Now.AddSeconds(2)
-        While got.Length < expected.Length AndAlso Now < until
-            Application.DoEvents()
-            If port.BytesToRead > 0 Then got += port.ReadExisting()
-            Threading.Thread.Sleep(10)
-        End While
+        PumpUntil(Function()
+                      If port.BytesToRead > 0 Then got += port.ReadExisting()
+                      Return got.Length >= expected.Length
+                  End Function)
         Return got
     End Function
 
@@ -81,10 +86,7 @@ Public MustInherit Class Lines
     ''' </summary>
     Protected Sub PCSays(s As String)
         PC.Write(s)
-        Dim until As Date = Now.AddSeconds(2)
-        While f.COMPC.BytesToRead < s.Length AndAlso Now < until
-            Threading.Thread.Sleep(10)
-        End While
+        PumpUntil(Function() f.COMPC.BytesToRead >= s.Length)
         Dim args = GetType(SerialDataReceivedEventArgs).GetConstructor(BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {GetType(SerialData)}, Nothing).Invoke({SerialData.Chars})
         GetType(SerialPort).GetMethod("OnDataReceived", BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {GetType(SerialDataReceivedEventArgs)}, Nothing).Invoke(f.COMPC, {args})
     End Sub

@@ -9,13 +9,12 @@ Public Class LogTest
     ''' </summary>
     Private Shared Function LogWith(text As String) As String
         Dim log As String = ""
-        Dim until As Date = Now.AddSeconds(2)
-        While Not log.Contains(text) AndAlso Now < until
-            Application.DoEvents()
-            Using r As New StreamReader(New FileStream("zRig.err", FileMode.Open, FileAccess.Read, FileShare.ReadWrite))
-                log = r.ReadToEnd()
-            End Using
-        End While
+        PumpUntil(Function()
+                      Using r As New StreamReader(New FileStream("zRig.err", FileMode.Open, FileAccess.Read, FileShare.ReadWrite))
+                          log = r.ReadToEnd()
+                      End Using
+                      Return log.Contains(text)
+                  End Function)
         Return log
     End Function
 
