@@ -74,7 +74,8 @@ Public Class formMain
 
         ' Drops stale bytes before the worker starts splitting on ";".
         COMRig.DiscardInBuffer()
-        BackgroundWorker1.RunWorkerAsync()
+        ' A worker still running from the last port goes on reading this one.
+        If Not BackgroundWorker1.IsBusy Then BackgroundWorker1.RunWorkerAsync()
     End Sub
 
 
@@ -109,7 +110,7 @@ Public Class formMain
                 ' A fragment too short to hold a command name is discarded.
                 If buf.Length < 2 Then
                     buf = ""
-                    Exit Sub
+                    Continue While
                 End If
 
                 Select Case buf
@@ -478,6 +479,10 @@ Public Class formMain
                 RS4800.Checked = True
             Case 9600
                 RS9600.Checked = True
+            Case 19200
+                RS19200.Checked = True
+            Case 38400
+                RS38400.Checked = True
             Case Else
                 GroupBox1.Visible = False
         End Select
@@ -485,6 +490,8 @@ Public Class formMain
         Select Case COMRig.StopBits
             Case StopBits.One
                 Stop1.Checked = True
+            Case StopBits.OnePointFive
+                Stop1R5.Checked = True
             Case StopBits.Two
                 Stop2.Checked = True
         End Select
@@ -500,10 +507,15 @@ Public Class formMain
     End Sub
 
     ''' <summary>
-    ''' Refills the port list once the worker ends after the rig port closes.
+    ''' Refills the port list once the worker ends after the rig port closes. When another port was
+    ''' opened before the worker ended, starts the worker again for it instead.
     ''' </summary>
     Private Sub RigClosed(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
-        Call GetRigComList()
+        If COMRig.IsOpen Then
+            BackgroundWorker1.RunWorkerAsync()
+        Else
+            Call GetRigComList()
+        End If
     End Sub
 
     Public Sub SetBAND(MHz As String)

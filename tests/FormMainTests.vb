@@ -21,6 +21,18 @@ Public Class FormMainTests
 
     <Fact>
     Public Sub SelectingPortsConnectsAndAFailedOpenRefillsTheList()
+        ' Another rig port, picked while the reader runs or before its end is handled, is read from.
+        Pick(f.RigComList, "/dev/ttyUSB1")
+        Pick(f.RigComList, "/dev/ttyUSB0")
+        Assert.True(f.COMRig.IsOpen)
+        f.RS9600.PerformClick()
+        Threading.Thread.Sleep(200)
+        Pick(f.RigComList, "/dev/ttyUSB0")
+        Rig.Write("FA07074000;")
+        PumpUntil(Function() f.txtFREQ.Text <> "")
+        Assert.True(f.COMRig.IsOpen)
+        Assert.Equal("7,074.000", f.txtFREQ.Text)
+
         Connect()
         Assert.True(f.COMRig.IsOpen AndAlso f.BackgroundWorker1.IsBusy)
         Assert.True(f.COMPC.IsOpen)
@@ -180,7 +192,7 @@ Public Class FormMainTests
         Assert.True(f.RS9600.Checked AndAlso f.Stop1.Checked AndAlso f.GroupBox1.Visible)
 
         OnDialog(Sub(d)
-                     CType(CType(d, PropertySettingDialog).PropertyGrid1.SelectedObject, SerialPort).BaudRate = 19200
+                     CType(CType(d, PropertySettingDialog).PropertyGrid1.SelectedObject, SerialPort).BaudRate = 57600
                      d.Close()
                  End Sub)
         DoubleClick(f.Label2)
