@@ -318,45 +318,45 @@ Public Class formMain
 
     End Sub
 
-    Private Sub TweetPC(p1 As String)
-        Call PrintERR("[PC] " & p1)
+    Private Sub TweetPC(msg As String)
+        Call PrintERR("[PC] " & msg)
     End Sub
 
-    Private Sub SendRig(p1 As String)
-        Call TweetRig("S " & p1)
+    Private Sub SendRig(cmd As String)
+        Call TweetRig("S " & cmd)
         ' When the port is closed, the command is dropped without notice.
-        If COMRig.IsOpen = True Then COMRig.Write(p1)
+        If COMRig.IsOpen = True Then COMRig.Write(cmd)
     End Sub
 
-    Private Sub TweetRig(p1 As String)
-        Call PrintERR("[Rig] " & p1)
+    Private Sub TweetRig(msg As String)
+        Call PrintERR("[Rig] " & msg)
     End Sub
 
-    Private Sub TweetNewCmd(p1 As String)
-        Call PrintERR("[New] " & p1)
+    Private Sub TweetNewCmd(msg As String)
+        Call PrintERR("[New] " & msg)
     End Sub
 
-    Private Sub SendPC(p1 As String)
-        Call TweetPC("S " & p1)
-        If COMPC.IsOpen = True Then COMPC.Write(p1)
+    Private Sub SendPC(cmd As String)
+        Call TweetPC("S " & cmd)
+        If COMPC.IsOpen = True Then COMPC.Write(cmd)
     End Sub
 
-    Private Function DispFreq(p1 As String) As String
+    Private Function DispFreq(freq As String) As String
         Dim n As Integer
 
-        While p1.StartsWith("0")
-            p1 = p1.Substring(1)
+        While freq.StartsWith("0")
+            freq = freq.Substring(1)
         End While
 
-        n = p1.Length
+        n = freq.Length
 
         ' Needs at least six digits once leading zeros are stripped, or Substring gets a negative
         ' length. "14074000" shows as "14,074.000" and "07074000" as "7,074.000".
-        Return p1.Substring(0, n - 6) + "," + p1.Substring(n - 6, 3) + "." + p1.Substring(n - 3)
+        Return freq.Substring(0, n - 6) + "," + freq.Substring(n - 6, 3) + "." + freq.Substring(n - 3)
     End Function
 
-    Private Function DispMode(p1 As String) As String
-        Select Case p1
+    Private Function DispMode(mode As String) As String
+        Select Case mode
             Case "1"
                 Return "LSB"
             Case "2"
@@ -390,12 +390,12 @@ Public Class formMain
     ''' Takes a sign and four digits. "+0150" shows as "+0.150". Any zero offset shows "0.000"
     ''' whatever its sign.
     ''' </summary>
-    Private Function DispRIT(p1 As String) As String
-        If p1.Substring(1) = "0000" Then
+    Private Function DispRIT(offset As String) As String
+        If offset.Substring(1) = "0000" Then
             Return "0.000"
         End If
 
-        Return p1.Substring(0, 2) & "." & p1.Substring(2)
+        Return offset.Substring(0, 2) & "." & offset.Substring(2)
     End Function
 
     Private Sub MemRead(sender As Object, e As MouseEventArgs) Handles ListBox1.MouseDoubleClick
@@ -447,11 +447,11 @@ Public Class formMain
         End If
     End Sub
 
-    Private Sub PrintERR(p1 As String)
+    Private Sub PrintERR(msg As String)
         ' Logging happens only when zRig.err already exists, so creating the file turns it on.
         ' Entries are appended.
         If My.Computer.FileSystem.FileExists("zRig.err") Then
-            My.Computer.FileSystem.WriteAllText("zRig.err", Now.ToString & " " & p1 & vbCrLf, True)
+            My.Computer.FileSystem.WriteAllText("zRig.err", Now.ToString & " " & msg & vbCrLf, True)
         End If
     End Sub
 
