@@ -96,7 +96,7 @@ Public Class formMain
     End Sub
 
     Private Sub RcvdFmPC(sender As Object, e As IO.Ports.SerialDataReceivedEventArgs) Handles COMPC.DataReceived
-        Dim ch As Char = vbNullChar
+        Dim ch As Char
         ' Static, so a command split across several DataReceived events is joined until its ";"
         ' arrives.
         Static buf As String = ""
@@ -104,7 +104,7 @@ Public Class formMain
         While COMPC.BytesToRead > 0
             ch = Chr(COMPC.ReadChar)
 
-            If CStr(ch) = ";" Then
+            If ch = ";" Then
                 Call TweetPC("R " & buf & ";")
 
                 ' A fragment too short to hold a command name is discarded.
@@ -171,7 +171,7 @@ Public Class formMain
 
                 buf = ""
             Else
-                buf += CStr(ch)
+                buf += ch
             End If
         End While
 
@@ -183,21 +183,21 @@ Public Class formMain
     ''' controls on the UI thread.
     ''' </summary>
     Private Sub RunRig(sender As Object, e As ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
-        Dim cmd As Char = vbNullChar
+        Dim ch As Char
         Dim buf As String = ""
 
         While COMRig.IsOpen = True
             If COMRig.BytesToRead > 0 Then
-                cmd = Chr(COMRig.ReadChar())
+                ch = Chr(COMRig.ReadChar())
 
-                If CStr(cmd) = ";" Then
+                If ch = ";" Then
                     Call TweetRig("R " & buf & ";")
 
                     ' buf is passed without its ";".
                     BackgroundWorker1.ReportProgress(0, buf)
                     buf = ""
                 Else
-                    buf += CStr(cmd)
+                    buf += ch
                 End If
             End If
         End While
@@ -631,7 +631,7 @@ Public Class formMain
     End Sub
 
     Private Sub StayTopToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles StayTopToolStripMenuItem1.Click
-        TopMost = Not (TopMost)
+        TopMost = Not TopMost
     End Sub
 
 End Class
