@@ -42,7 +42,7 @@ Partial Class formMain
         Me.txtFREQ = New System.Windows.Forms.TextBox()
         Me.ContextMenuStrip2 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.ToolStripMenuItem1R9 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem3R3 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripMenuItem3R5 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem7 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem10 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem14 = New System.Windows.Forms.ToolStripMenuItem()
@@ -260,7 +260,7 @@ Partial Class formMain
         'ContextMenuStrip2
         '
         Me.ContextMenuStrip2.Font = New System.Drawing.Font("Meiryo UI", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.ContextMenuStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem1R9, Me.ToolStripMenuItem3R3, Me.ToolStripMenuItem7, Me.ToolStripMenuItem10, Me.ToolStripMenuItem14, Me.ToolStripMenuItem18, Me.ToolStripMenuItem21, Me.ToolStripMenuItem24, Me.ToolStripMenuItem28, Me.ToolStripMenuItem50, Me.ToolStripSeparator1, Me.MEMOToolStripMenuItem, Me.MEMODeleteToolStripMenuItem, Me.MEMOClearToolStripMenuItem, Me.ToolStripSeparator2, Me.StayTopToolStripMenuItem1})
+        Me.ContextMenuStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem1R9, Me.ToolStripMenuItem3R5, Me.ToolStripMenuItem7, Me.ToolStripMenuItem10, Me.ToolStripMenuItem14, Me.ToolStripMenuItem18, Me.ToolStripMenuItem21, Me.ToolStripMenuItem24, Me.ToolStripMenuItem28, Me.ToolStripMenuItem50, Me.ToolStripSeparator1, Me.MEMOToolStripMenuItem, Me.MEMODeleteToolStripMenuItem, Me.MEMOClearToolStripMenuItem, Me.ToolStripSeparator2, Me.StayTopToolStripMenuItem1})
         Me.ContextMenuStrip2.Name = "ContextMenuStrip2"
         Me.ContextMenuStrip2.Size = New System.Drawing.Size(153, 346)
         '
@@ -270,11 +270,11 @@ Partial Class formMain
         Me.ToolStripMenuItem1R9.Size = New System.Drawing.Size(152, 22)
         Me.ToolStripMenuItem1R9.Text = "1.9"
         '
-        'ToolStripMenuItem3R3
+        'ToolStripMenuItem3R5
         '
-        Me.ToolStripMenuItem3R3.Name = "ToolStripMenuItem3R3"
-        Me.ToolStripMenuItem3R3.Size = New System.Drawing.Size(152, 22)
-        Me.ToolStripMenuItem3R3.Text = "3.5"
+        Me.ToolStripMenuItem3R5.Name = "ToolStripMenuItem3R5"
+        Me.ToolStripMenuItem3R5.Size = New System.Drawing.Size(152, 22)
+        Me.ToolStripMenuItem3R5.Text = "3.5"
         '
         'ToolStripMenuItem7
         '
@@ -569,7 +569,7 @@ Partial Class formMain
     Friend WithEvents CPKTUToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ContextMenuStrip2 As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents ToolStripMenuItem1R9 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripMenuItem3R3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3R5 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem7 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem10 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem14 As System.Windows.Forms.ToolStripMenuItem

@@ -455,7 +455,7 @@ Public Class formMain
         End If
     End Sub
 
-    Private Sub Label2_Click(sender As Object, e As EventArgs) Handles Label2.MouseDoubleClick
+    Private Sub Label2_MouseDoubleClick(sender As Object, e As EventArgs) Handles Label2.MouseDoubleClick
         Dim ps As New PropertySettingDialog
 
         ' The port is closed first so the grid can change PortName, which cannot be set while the
@@ -585,7 +585,7 @@ Public Class formMain
         Call SendRig("ID;")
     End Sub
 
-    Private Sub SelectBAND(sender As Object, e As EventArgs) Handles ToolStripMenuItem1R9.Click, ToolStripMenuItem28.Click, ToolStripMenuItem24.Click, ToolStripMenuItem21.Click, ToolStripMenuItem18.Click, ToolStripMenuItem14.Click, ToolStripMenuItem10.Click, ToolStripMenuItem50.Click, ToolStripMenuItem3R3.Click, ToolStripMenuItem7.Click
+    Private Sub SelectBAND(sender As Object, e As EventArgs) Handles ToolStripMenuItem1R9.Click, ToolStripMenuItem28.Click, ToolStripMenuItem24.Click, ToolStripMenuItem21.Click, ToolStripMenuItem18.Click, ToolStripMenuItem14.Click, ToolStripMenuItem10.Click, ToolStripMenuItem50.Click, ToolStripMenuItem3R5.Click, ToolStripMenuItem7.Click
 
         ' Only these three menu texts are not already the two-digit MHz key that SetBAND expects.
         Select Case sender.ToString

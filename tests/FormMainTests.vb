@@ -106,7 +106,7 @@ Public Class FormMainTests
     <Fact>
     Public Sub BandAndModeMenus()
         Pick(f.RigComList, "/dev/ttyUSB0")
-        f.ToolStripMenuItem3R3.PerformClick()
+        f.ToolStripMenuItem3R5.PerformClick()
         f.ToolStripMenuItem50.PerformClick()
         f.AToolStripMenuItem.PerformClick()
         Assert.Equal("BS01;BS10;MD0A;", Heard(Rig, "BS01;BS10;MD0A;"))
